@@ -14,6 +14,7 @@ Namespace ASP
 <System.Runtime.CompilerServices.CompilerGlobalScope()>
 Public Class doctorincentive_billwiseincentiveeditdetails_aspx
     Inherits Global.DoctorIncentive_BillwiseIncentiveEditDetails
+    Implements System.Web.SessionState.IRequiresSessionState
 
     Private Shared __initialized As Boolean
     Private Shared __stringResource As Object
