@@ -138,6 +138,8 @@ Partial Class DoctorIncentive_BillwiseIncentiveEditDetails
 
                 txtDoctor.Value = dtBill.Rows(0)("DOC_NAME").ToString()
                 lblNonInsured.InnerText = FormatNumber(dtBill.Rows(0)("noninsuredAmt").ToString(), decimalCount, , , False)
+                lblDuduct.InnerText = FormatNumber(dblDeduct, decimalCount, , , False)
+                lblCoPayment.InnerText = FormatNumber(dblCopay, decimalCount, , , False)
 
                 RptProcedReq.DataSource = Nothing
                 RptProcedReq.DataBind()
