@@ -23,7 +23,12 @@ nginx -p "$PWD/" -c deploy/nginx.conf
 page="http://127.0.0.1:8080/DoctorIncentive/BillwiseIncentiveEditDetails.aspx"
 # The site is up once the page answers; without a session it sends the browser to sign in.
 for _ in $(seq 120); do
-    [ "$(curl -s -o /dev/null -w '%{http_code}' "$page")" = 302 ] && break
+    kill -0 "$(cat .run/fastcgi.pid)" 2>/dev/null || break
+    if [ "$(curl -s -o /dev/null -w '%{http_code}' "$page")" = 302 ]; then
+        echo "The page: $page?billSlno=<bill serial number>&mType=<L|LR|R|O|OR|S>"
+        exit 0
+    fi
     sleep 1
 done
-echo "The page: $page?billSlno=<bill serial number>&mType=<L|LR|R|O|OR|S>"
+echo "The site did not answer: see .run/fastcgi.log and .run/nginx-error.log" >&2
+exit 1
