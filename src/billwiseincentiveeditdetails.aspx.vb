@@ -206,7 +206,8 @@ Partial Class DoctorIncentive_BillwiseIncentiveEditDetails
                 End If
             End If
         Catch ex As Exception
-            ' Errors are only logged, and the user gets no message.
+            ' Errors are logged, and the user is told that nothing was saved.
+            _genFun.RunScript(Me, "ShowError('Warning','Data not updated');", False)
             _genFun.AddToLogFile("Method : " & System.Reflection.MethodBase.GetCurrentMethod().Name & " , Exception: " & ex.Message & " Exception Path : " & System.Web.HttpContext.Current.Request.RawUrl, ex, "", "")
         End Try
     End Sub

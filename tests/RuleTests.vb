@@ -93,17 +93,19 @@ Public Class RuleTests
     End Sub
 
     <Fact>
-    Public Sub AShareThatIsNotANumberIsLoggedWithNoMessage()
-        SeedBill(208, "O", 0D, {500D, 100D, 0D, 0D})
+    Public Sub ABlankShareIsLoggedAndTheUserToldThatNothingWasSaved()
+        SeedBill(208, "O", 0D, {500D, 100D, 0D, 0D}, {900D, 90D, 0D, 0D})
         Dim browser = NewBrowser()
         Dim strHtml As String = OpenSignedIn(browser, PageUrl(208, "O"))
         Dim intLogLength As Integer = ErrorLog().Length
 
-        Dim strAnswer As String = Save(browser, PageUrl(208, "O"), strHtml, New Dictionary(Of Integer, String) From {{1, "12a"}})
+        Dim strAnswer As String = Save(browser, PageUrl(208, "O"), strHtml, New Dictionary(Of Integer, String) From {{1, ""}, {2, "95"}})
 
-        Assert.DoesNotContain("ShowError('", strAnswer)
+        Assert.Contains("ShowError('Warning','Data not updated');", strAnswer)
+        Assert.DoesNotContain("Data updated successfully", strAnswer)
         Assert.Contains("Method : btSave_Click", ErrorLog().Substring(intLogLength))
         Assert.Equal(100D, StoredShare(208, "O", 1))
+        Assert.Equal(90D, StoredShare(208, "O", 2))
     End Sub
 
 End Class
