@@ -20,16 +20,14 @@ Partial Class DoctorIncentive_BillwiseIncentiveEditDetails
             _genFun.CheckSession()
             If IsPostBack = False Then
 
-                Dim hsp As New HospitalDto
-                Dim intHospital As New HospitalDto
                 Dim hspdomain As New HospitalBLL
                 Dim _Criteria As New Criteria
                 ' Only the first hospital record is used.
-                intHospital = hspdomain.Retrieve(_Criteria)(0)
+                Dim hospital As HospitalDto = hspdomain.Retrieve(_Criteria)(0)
 
                 ' decimalCount is a page field, so this value lasts only for the first request.
                 ' GetBillDetails must run after it is set here.
-                decimalCount = Convert.ToInt32(intHospital.HospitalDecimal)
+                decimalCount = Convert.ToInt32(hospital.HospitalDecimal)
                 ' When the hospital setting is 0, the client gets 2 decimals, but decimalCount
                 ' itself stays 0.
                 hidDecimal.Value = IIf(decimalCount = 0, 2, decimalCount)
@@ -47,8 +45,7 @@ Partial Class DoctorIncentive_BillwiseIncentiveEditDetails
 
             Dim strBillslno As String = Request.QueryString("billSlno")
             Dim strMType As String = Request.QueryString("mType")
-            Dim dtBill As New DataTable
-            dtBill = _docIncBll.GetBillDetailsForIncentiveEdit(strBillslno, strMType)
+            Dim dtBill As DataTable = _docIncBll.GetBillDetailsForIncentiveEdit(strBillslno, strMType)
             Dim dtGrid As DataTable
             Dim drNew As DataRow
             Dim dblDeduct As Decimal = 0.0
@@ -119,7 +116,6 @@ Partial Class DoctorIncentive_BillwiseIncentiveEditDetails
                 Else
                     lblBillMode.InnerText = "OP"
                 End If
-                lblBillNo.InnerText = ""
                 lblBillNo.InnerText = dtBill.Rows(0)("Bm_No").ToString()
                 hidBillslno.Value = dtBill.Rows(0)("Bmc_Slno").ToString()
                 lblBillDate.InnerText = dtBill.Rows(0)("Bmd_Date").ToString()
@@ -159,7 +155,7 @@ Partial Class DoctorIncentive_BillwiseIncentiveEditDetails
     Protected Sub btSave_Click(sender As Object, e As EventArgs) Handles btSave.Click
         Try
             Dim lstDocShares As New List(Of DoctorShareDto)
-            Dim _doctorShare As New DoctorShareDto
+            Dim _doctorShare As DoctorShareDto
             Dim dblMaxShAmt As Double
             Dim dblShAmt As Double
             ' The bill is read again so the limit comes from the stored net amounts rather than
